@@ -20,6 +20,15 @@
     <link href="../jqueryui/JSGrid/jsgrid-theme.min.css" rel="stylesheet" type="text/css" />
     <link href="../jqueryui/JSGrid/jsgrid.min.css" rel="stylesheet" type="text/css" />
     <script src="../PharmacyStore/Script/QuotationSupplierWise.js?x=1234" type="text/javascript"></script>
+    <script type="text/javascript">
+        function Close() {
+            if ('<%= Request("Pagefrom") %>' != '') {
+                window.location.href = '<%= Request("Pagefrom") %>';
+            } else {
+                window.close();
+            }
+        }
+    </script>
     <style>
         .divNormalMessage {
             background: url(/Images/divLoading.png) no-repeat;
@@ -420,7 +429,7 @@
                       
                          
                         <input type="button" id="BtnDeleteQuo" name="btnSave" class="NewButton" style="width: 100px;height:30px; float: right;
-                                margin-right: 5px; height:30px;" value=" Delete[Alt+L] " runat="server" visible="false"/>
+                                margin-right: 5px;" value=" Delete[Alt+L] " runat="server" visible="false"/>
                           
                             <button id="btnSave" class="NewButton" style="width: 100px; float: right;
                                 margin-right: 5px;height:30px;" runat="server">Save[Alt+S]</button>

@@ -295,7 +295,6 @@ Partial Class PharmacyStore_QuotationSupplierWise
         txtSupplier.Value = ""
         hidQuotationSlno.Value = ""
         hidSupplier.Value = ""
-        hidTaxBasedOn.Value = ""
         BTNprint.Disabled = True
         DivDelete.Visible = False
         DivReasonDialog.Visible = False

@@ -17,7 +17,6 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/PharmacyStore/QuotationSupplierWise.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
                 Dim dependencies(1) As String
                 dependencies(0) = "~/PharmacyStore/QuotationSupplierWise.aspx"
                 dependencies(1) = "~/PharmacyStore/QuotationSupplierWise.aspx.vb"
@@ -109,16 +108,16 @@ Namespace ASP
             parameterContainer.Controls(0).RenderControl(__w)
             parameterContainer.Controls(1).RenderControl(__w)
             parameterContainer.Controls(2).RenderControl(__w)
-            Me.WriteUTF8ResourceString(__w, 0, 349, True)
+            __w.Write(vbCrLf & "     ")
             parameterContainer.Controls(3).RenderControl(__w)
-            Me.WriteUTF8ResourceString(__w, 349, 277, True)
+            __w.Write(vbCrLf & "        ")
             parameterContainer.Controls(4).RenderControl(__w)
             parameterContainer.Controls(5).RenderControl(__w)
-            Me.WriteUTF8ResourceString(__w, 626, 2144, True)
+            __w.Write(vbCrLf & "    <script src=""../jqueryui/js/jquery-1.9.1.js"" type=""text/javascript""></script>" & vbCrLf & "    <script src=""../jqueryui/jquery.table.addrow.js"" type=""text/javascript""></script>" & vbCrLf & "    <script src=""../jqueryui/jquery.table.addrow-1.0.0.js"" type=""text/javascript""></script>" & vbCrLf & "    <script src=""../jqueryui/jquery.multiselect.filter.min.js"" type=""text/javascript""></script>" & vbCrLf & "    <script src=""../jqueryui/jquery.multiselect.min.js"" type=""text/javascript""></script>" & vbCrLf & "    <script src=""../jqueryui/jquery-ui-1.10.0.custom.min.js"" type=""text/javascript""></script>" & vbCrLf & "     <script src=""../jqueryui/JSGrid/jsgrid.min.js"" type=""text/javascript""></script>" & vbCrLf & "    <link href=""../jqueryui/JSGrid/jsgrid-theme.min.css"" rel=""stylesheet"" type=""text/css"" />" & vbCrLf & "    <link href=""../jqueryui/JSGrid/jsgrid.min.css"" rel=""stylesheet"" type=""text/css"" />" & vbCrLf & "    <script src=""../PharmacyStore/Script/QuotationSupplierWise.js?x=1234"" type=""text/javascript""></script>" & vbCrLf & "    <script type=""text/javascript"">" & vbCrLf & "        function Close() {" & vbCrLf & "            if ('")
             __w.Write(Request("Pagefrom"))
-            Me.WriteUTF8ResourceString(__w, 2770, 39408, True)
+            __w.Write("' != '') {" & vbCrLf & "                window.location.href = '")
             __w.Write(Request("Pagefrom"))
-            Me.WriteUTF8ResourceString(__w, 42178, 33244, True)
+            __w.Write("';" & vbCrLf & "            } else {" & vbCrLf & "                window.close();" & vbCrLf & "            }" & vbCrLf & "        }" & vbCrLf & "    </script>" & vbCrLf & "    <style>" & vbCrLf & "        .divNormalMessage {" & vbCrLf & "            background: url(/Images/divLoading.png) no-repeat;" & vbCrLf & "            width: 175px;" & vbCrLf & "            height: 74px;" & vbCrLf & "            padding-left: 75px;" & vbCrLf & "            padding-top: 8px;" & vbCrLf & "            -webkit-border-radius: 5px;" & vbCrLf & "            color: Gray;" & vbCrLf & "            font-size: 15px;" & vbCrLf & "            font-weight: bold;" & vbCrLf & "            display: none;" & vbCrLf & "            position: fixed;" & vbCrLf & "            top: 48%;" & vbCrLf & "            left: 48%;" & vbCrLf & "            z-index: 1000;" & vbCrLf & "        }" & vbCrLf & "          #rptGrid th {" & vbCrLf & "               text-align: left;         " & vbCrLf & "           }" & vbCrLf & "    </style>" & vbCrLf)
         End Sub
 
         <DebuggerNonUserCode()>
@@ -199,13 +198,13 @@ Namespace ASP
             CType(ctrl, IAttributeAccessor).SetAttribute("class", "LGShadow LGBorder")
             CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 32%; position: absolute;top:50%;left: 50%;" & vbCrLf & "                    color: black;z-index:0; transform:translate(-50%,-50%);")
             Dim parser As IParserAccessor = ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(75422, 293, True))
+            parser.AddParsedSubObject(New LiteralControl("            " & vbCrLf & "                  <table style=""width: 100%; height: 100%; border-collapse: collapse;"">" & vbCrLf & "                        <tr>" & vbCrLf & "                            <td colspan=""2"" class=""LYFtop"" style=""height: 20px;"">" & vbCrLf & "                                <table style=""width: 100%;"">" & vbCrLf & "                                    <tr>" & vbCrLf & "                                        <td style=""width: 85%;"">" & vbCrLf & "                                            <b>Reason</b>" & vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""width: 15%; vertical-align: top; text-align: right;"">" & vbCrLf & "                                            "))
             Dim closeButtonControl As ImageButton = __BuildControlbtnResonDialogClose()
             parser.AddParsedSubObject(closeButtonControl)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(75715, 588, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        </td>" & vbCrLf & "                                    </tr>" & vbCrLf & "                                </table>" & vbCrLf & "                            </td>" & vbCrLf & "                        </tr>" & vbCrLf & "                         <tr>" & vbCrLf & "                            <td style=""width: 3%;"">" & vbCrLf & "                            </td>" & vbCrLf & "                            <td>" & vbCrLf & "                                &nbsp;" & vbCrLf & "                            </td>" & vbCrLf & "                        </tr>" & vbCrLf & "                        <tr>" & vbCrLf & "                            <td>" & vbCrLf & "                            </td>" & vbCrLf & "                            <td style=""width: 97%; height: 97%; vertical-align: top;"">" & vbCrLf & "                                "))
             Dim reasonText As HtmlTextArea = __BuildControltxtReason()
             parser.AddParsedSubObject(reasonText)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(76303, 351, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            </td>" & vbCrLf & "                        </tr>" & vbCrLf & "                        <tr>" & vbCrLf & "                            <td>" & vbCrLf & "                            </td>" & vbCrLf & "                            <td style=""width: 97%; height: 97%; vertical-align: top;"">" & vbCrLf & "                                "))
             Dim saveEditButton As HtmlInputButton = __BuildControlBtnSaveEdit()
             parser.AddParsedSubObject(saveEditButton)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            </td>" & vbCrLf & "                        </tr>" & vbCrLf & "                    </table>" & vbCrLf & "                "))
@@ -255,13 +254,13 @@ Namespace ASP
             CType(ctrl, IAttributeAccessor).SetAttribute("class", "LGShadow LGBorder")
             CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 32%; position: absolute; top: 50%; left: 50%;transform:translate(-50%,-50%); color: black;z-index:1;")
             Dim parser As IParserAccessor = ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(76654, 293, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    <table style=""width: 100%; height: 100%; border-collapse: collapse;"">" & vbCrLf & "                        <tr>" & vbCrLf & "                            <td colspan=""2"" class=""LYFtop"" style=""height: 20px;"">" & vbCrLf & "                                <table style=""width: 100%;"">" & vbCrLf & "                                    <tr>" & vbCrLf & "                                        <td style=""width: 85%;"">" & vbCrLf & "                                            <b>Reason</b>" & vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""width: 15%; vertical-align: top; text-align: right;"">" & vbCrLf & "                                            "))
             Dim closeButtonControl As ImageButton = __BuildControlBtnDeletClose()
             parser.AddParsedSubObject(closeButtonControl)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(76947, 605, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                        </td>" & vbCrLf & "                                    </tr>" & vbCrLf & "                                </table>" & vbCrLf & "                            </td>" & vbCrLf & "                        </tr>" & vbCrLf & "                        <tr>" & vbCrLf & "                            <td style=""width: 3%;"">" & vbCrLf & "                            </td>" & vbCrLf & "                            <td>" & vbCrLf & "                                &nbsp;" & vbCrLf & "                            </td>" & vbCrLf & "                        </tr>" & vbCrLf & "                        <tr>" & vbCrLf & "                            <td>" & vbCrLf & "                            </td>" & vbCrLf & "                            <td style=""width: 97%; height: 97%; vertical-align: top;"">" & vbCrLf & "                                "))
             Dim deleteReasonText As HtmlTextArea = __BuildControltxtDeleteReason()
             parser.AddParsedSubObject(deleteReasonText)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(77552, 351, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            </td>" & vbCrLf & "                        </tr>" & vbCrLf & "                        <tr>" & vbCrLf & "                            <td>" & vbCrLf & "                            </td>" & vbCrLf & "                            <td style=""width: 97%; height: 97%; vertical-align: top;"">" & vbCrLf & "                                "))
             Dim deleteButton As HtmlInputButton = __BuildControlbtnDelete()
             parser.AddParsedSubObject(deleteButton)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            </td>" & vbCrLf & "                        </tr>" & vbCrLf & "                    </table>" & vbCrLf & "                "))
@@ -409,7 +408,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control13(__ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(77903, 3242, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                               " & vbCrLf & "                            " & vbCrLf & "                            " & vbCrLf & "                            " & vbCrLf & "                            " & vbCrLf & "                            " & vbCrLf & "                            " & vbCrLf & "                            " & vbCrLf & "                            " & vbCrLf & "                                        "))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -684,7 +683,7 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control30() As HtmlSelect
-            Dim ctrl As New HtmlSelect()
+            Dim ctrl As New RepeaterSelect()
             ctrl.TemplateControl = Me
             ctrl.ID = "cmbQtyType"
             ctrl.Disabled = True
@@ -792,7 +791,7 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control38() As HtmlSelect
-            Dim ctrl As New HtmlSelect()
+            Dim ctrl As New RepeaterSelect()
             ctrl.TemplateControl = Me
             ctrl.ID = "cmbFreeType"
             ctrl.Disabled = True
@@ -1556,7 +1555,7 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control82() As HtmlSelect
-            Dim ctrl As New HtmlSelect()
+            Dim ctrl As New RepeaterSelect()
             ctrl.TemplateControl = Me
             ctrl.ID = "cmbQtyType"
             CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 5em;")
@@ -1617,7 +1616,7 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Function __BuildControl__control87() As HtmlSelect
-            Dim ctrl As New HtmlSelect()
+            Dim ctrl As New RepeaterSelect()
             ctrl.TemplateControl = Me
             ctrl.ID = "cmbFreeType"
             CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 5em;")
@@ -2009,7 +2008,7 @@ Namespace ASP
             ctrl.Visible = False
             ctrl.ID = "BtnDeleteQuo"
             ctrl.Value = " Delete[Alt+L] "
-            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 100px;height:30px; float: right;" & vbCrLf & "                                margin-right: 5px; height:30px;")
+            CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 100px;height:30px; float: right;" & vbCrLf & "                                margin-right: 5px;")
             Return ctrl
         End Function
 
@@ -2102,7 +2101,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                "))
             Dim deleteDialog As HtmlGenericControl = __BuildControlDivDelete()
             parser.AddParsedSubObject(deleteDialog)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(81145, 937, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                <table style=""width: 100%; text-align: left; vertical-align: top"" id=""FullTable"">" & vbCrLf & "                    <tr>" & vbCrLf & "                        <td style=""width: 3%;"">" & vbCrLf & "                            <table style=""width: 100%;"">" & vbCrLf & "                                <tr>" & vbCrLf & "                                    <td style=""width: 3%;"">" & vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style=""width: 10%;"">" & vbCrLf & "                                        Quotation No" & vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style=""width: 20%;"">" & vbCrLf & "                                        "))
             Dim quotationNoText As HtmlInputText = __BuildControltxtQuotationNo()
             parser.AddParsedSubObject(quotationNoText)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                </td>" & vbCrLf & "                                <td>" & vbCrLf & "                                    Date" & vbCrLf & "                                </td>" & vbCrLf & "                                <td >" & vbCrLf & "                                    "))
@@ -2120,13 +2119,13 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                </td>" & vbCrLf & "                                <td>" & vbCrLf & "                                    Quotation Type" & vbCrLf & "                                </td>" & vbCrLf & "                                <td>" & vbCrLf & "                                    "))
             Dim quotationTypeSelect As HtmlSelect = __BuildControlcmbQutationType()
             parser.AddParsedSubObject(quotationTypeSelect)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(82082, 313, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                </tr>" & vbCrLf & "                                <tr>" & vbCrLf & "                                    <td style=""width: 3%;"">" & vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style=""width: 10%;"">" & vbCrLf & "                                        Representative" & vbCrLf & "                                    </td>" & vbCrLf & "                                    <td style=""width: 20%;"">" & vbCrLf & "                                        "))
             Dim representativeText As HtmlInputText = __BuildControltxtRepresentative()
             parser.AddParsedSubObject(representativeText)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                </td>" & vbCrLf & "                                <td>" & vbCrLf & "                                    Expiry Date" & vbCrLf & "                                </td>" & vbCrLf & "                                <td>" & vbCrLf & "                                    "))
             Dim expiryDateText As HtmlInputText = __BuildControltxtExpiryDate()
             parser.AddParsedSubObject(expiryDateText)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(82395, 482, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </td>" & vbCrLf & "                                </tr>" & vbCrLf & "                                "))
             Dim modeSubHidden As HtmlInputHidden = __BuildControlhdnModeSub()
             parser.AddParsedSubObject(modeSubHidden)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
@@ -2135,7 +2134,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                         "))
             Dim medIssueListDiv As HtmlGenericControl = __BuildControldiv_medIssueList()
             parser.AddParsedSubObject(medIssueListDiv)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(82877, 362, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                " & vbCrLf & "                            </table>" & vbCrLf & "                        </td>" & vbCrLf & "                    </tr>" & vbCrLf & "                     " & vbCrLf & "                    <tr style=""text-align: right;"">" & vbCrLf & "                      <td>" & vbCrLf & "                      " & vbCrLf & "                      "))
             Dim closeButtonControl As HtmlInputButton = __BuildControlCloseButton()
             parser.AddParsedSubObject(closeButtonControl)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                      " & vbCrLf & "                      " & vbCrLf & "                      " & vbCrLf & "                         " & vbCrLf & "                        "))
@@ -2184,7 +2183,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        "))
             Dim updateProgressControl As UpdateProgress = __BuildControlUpdateProgress1()
             parser.AddParsedSubObject(updateProgressControl)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(83239, 666, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        "))
             Dim updatePanelControl As UpdatePanel = __BuildControlUpdHome()
             parser.AddParsedSubObject(updatePanelControl)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        <iframe id=""ItemWiseSearch""  style=""display: none;""></iframe>" & vbCrLf & "    " & vbCrLf & "    "))
@@ -2221,6 +2220,19 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Public Overrides Sub ProcessRequest(context As HttpContext)
             MyBase.ProcessRequest(context)
+        End Sub
+    End Class
+
+    ' Mono's HtmlSelect empties its options on every DataBind, even with no data source (ASP.NET keeps them):
+    ' the repeater's type selects keep the options of their markup.
+    Public Class RepeaterSelect
+        Inherits HtmlSelect
+
+        Protected Overrides Sub OnDataBinding(ByVal e As EventArgs)
+            Dim parsed(Items.Count - 1) As ListItem
+            Items.CopyTo(parsed, 0)
+            MyBase.OnDataBinding(e)
+            If DataSource Is Nothing Then Items.AddRange(parsed)
         End Sub
     End Class
 End Namespace
