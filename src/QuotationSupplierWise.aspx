@@ -431,7 +431,7 @@
                         <input type="button" id="BtnDeleteQuo" name="btnSave" class="NewButton" style="width: 100px;height:30px; float: right;
                                 margin-right: 5px;" value=" Delete[Alt+L] " runat="server" visible="false"/>
                           
-                            <button id="btnSave" class="NewButton" style="width: 100px; float: right;
+                            <button id="btnSave" type="button" class="NewButton" style="width: 100px; float: right;
                                 margin-right: 5px;height:30px;" runat="server">Save[Alt+S]</button>
                           <input type="button" id="BTNprint" runat="server" disabled="true" name="BTNprint"
                                 class="NewButton" style="width: 100px; float: right;
@@ -441,7 +441,6 @@
                         <input type="button" id="BtnViewTerms" name="BtnViewTerms" style="background-color: #fccd4d !important;"
                             class="SubButton" value=" View Supplier Terms and Conditions " runat="server" />
                         <input type="hidden" id="HidSupplierBasedItem" runat="server" />                   
-                        </div>
                     <input type="hidden" id="hidQuotationSlno" runat="server" />
             </ContentTemplate>
         </asp:UpdatePanel>

@@ -2017,6 +2017,7 @@ Namespace ASP
             Dim ctrl As New HtmlButton()
             btnSave = ctrl
             ctrl.TemplateControl = Me
+            CType(ctrl, IAttributeAccessor).SetAttribute("type", "button")
             CType(ctrl, IAttributeAccessor).SetAttribute("class", "NewButton")
             ctrl.ID = "btnSave"
             CType(ctrl, IAttributeAccessor).SetAttribute("style", "width: 100px; float: right;" & vbCrLf & "                                margin-right: 5px;height:30px;")
@@ -2155,7 +2156,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
             Dim supplierBasedItemHidden As HtmlInputHidden = __BuildControlHidSupplierBasedItem()
             parser.AddParsedSubObject(supplierBasedItemHidden)
-            parser.AddParsedSubObject(New LiteralControl("                   " & vbCrLf & "                        </div>" & vbCrLf & "                    "))
+            parser.AddParsedSubObject(New LiteralControl("                   " & vbCrLf & "                    "))
             Dim quotationSlnoHidden As HtmlInputHidden = __BuildControlhidQuotationSlno()
             parser.AddParsedSubObject(quotationSlnoHidden)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            "))
