@@ -1,7 +1,7 @@
--- Sample data: one hospital, one store, one user with both rights.
+-- Sample data: one hospital, one store, one user with both rights (U1) and one with none (U2).
 INSERT INTO ps_hospital VALUES ('H1', 'City Hospital', 2, 2);
 INSERT INTO ps_store VALUES ('ST1', 'H1', 'Main Pharmacy Store', 0, 'N', 'S', 1001);
-INSERT INTO ps_user VALUES ('U1', 'H1', 'Store Keeper');
+INSERT INTO ps_user VALUES ('U1', 'H1', 'Store Keeper'), ('U2', 'H1', 'Store Assistant');
 INSERT INTO ps_userrights VALUES
     ('H1', 'U1', 'PS', 'S', 'ALLOW_EDIT_QUOTATION'),
     ('H1', 'U1', 'PS', 'S', 'ALLOW_DELETE_QUOTATION');
