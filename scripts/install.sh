@@ -2,7 +2,7 @@
 # Installs what the site and its tests need (Debian packages, npm), then builds App.dll and the sign-in stand-in.
 set -euo pipefail
 cd "$(dirname "$0")/.."
-pkgs="mono-runtime mono-fastcgi-server4 libmono-system-web4.0-cil libmono-system-web-extensions4.0-cil ca-certificates-mono nginx-light postgresql"
+pkgs="mono-runtime mono-fastcgi-server4 libmono-system-web4.0-cil libmono-system-web-extensions4.0-cil ca-certificates-mono nginx-light postgresql curl"
 if ! dpkg -s $pkgs >/dev/null 2>&1; then
     apt-get update -qq
     DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $pkgs >/dev/null
