@@ -1,9 +1,11 @@
 #!/usr/bin/env bash
-# Starts PostgreSQL (own cluster, schema and sample data on first start), Mono's FastCGI server and nginx.
+# Installs and builds what is missing (scripts/install.sh), then starts PostgreSQL (own cluster, schema and
+# sample data on first start), Mono's FastCGI server and nginx.
 # PORT (default 8080) is the site's port; FCGI_PORT (default 9000) the FastCGI server's.
 set -euo pipefail
 cd "$(dirname "$0")/.."
 ROOT=$(pwd); RUN=$ROOT/.run; PORT=${PORT:-8080}; FCGI_PORT=${FCGI_PORT:-9000}
+bash scripts/install.sh
 PGDATA=${PGDATA:-/var/tmp/pharmacystore-pgdata}; PGBIN=$(ls -d /usr/lib/postgresql/*/bin | tail -n 1)
 mkdir -p "$RUN"
 if [ ! -f "$PGDATA/PG_VERSION" ]; then

@@ -2,7 +2,6 @@
 # Installs what is missing, builds, starts the site (scripts/start.sh) and runs the tests against it.
 set -uo pipefail
 cd "$(dirname "$0")/.."
-bash scripts/install.sh || exit 1
 bash scripts/start.sh || exit 1
 dotnet test tests/QuotationTests.vbproj -nologo 2>&1 | tee .run/test.log
 status=${PIPESTATUS[0]}

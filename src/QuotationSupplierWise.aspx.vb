@@ -188,12 +188,11 @@ Partial Class PharmacyStore_QuotationSupplierWise
     Private Shared Function HighlightMatch(ByVal text As String, ByVal filter As String) As String
         If String.IsNullOrEmpty(text) Then Return ""
         If String.IsNullOrEmpty(filter) Then Return HttpUtility.HtmlEncode(text)
-        Dim encFilter As String = HttpUtility.HtmlEncode(filter)
         Dim sbOut As New StringBuilder
         Dim pos As Integer = 0
         For Each m As Match In Regex.Matches(text, Regex.Escape(filter), RegexOptions.IgnoreCase)
             sbOut.Append(HttpUtility.HtmlEncode(text.Substring(pos, m.Index - pos)))
-            sbOut.Append("<span style='color:red'>").Append(encFilter).Append("</span>")
+            sbOut.Append("<span style='color:red'>").Append(HttpUtility.HtmlEncode(m.Value)).Append("</span>")
             pos = m.Index + m.Length
         Next
         sbOut.Append(HttpUtility.HtmlEncode(text.Substring(pos)))

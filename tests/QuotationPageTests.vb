@@ -55,7 +55,9 @@ Public Class QuotationPageTests
     <Fact>
     Public Sub LoadAjaxAnswersEachType()
         Dim c = PageClient.SignedIn()
-        Assert.Contains("InsertSupplier('Acme Pharma Distributors','SU1')", c.LoadAjax("Type", "Supplier", "sFilter", "acme"))
+        Dim suppliers = c.LoadAjax("Type", "Supplier", "sFilter", "acme")
+        Assert.Contains("InsertSupplier('Acme Pharma Distributors','SU1')", suppliers)
+        Assert.Contains("<span style='color:red'>Acme</span> Pharma", suppliers)
         Assert.Contains("No Data Found", c.LoadAjax("Type", "Supplier", "sFilter", "zzz"))
         Assert.Contains("Payment within 30 days.<br/>Delivery within 7 days.", c.LoadAjax("Type", "SupplierTermsConditions", "SupCode", "SU1"))
         Assert.Contains("InsertManufacturer('Sun Laboratories','MF1')", c.LoadAjax("Type", "Manufacturer", "sFilter", "sun"))
