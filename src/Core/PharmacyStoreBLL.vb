@@ -70,6 +70,7 @@ Namespace Cylaza.Mediware.CAS.Core
             Return dt.Rows(0)("STN_NEXTQUONO").ToString()
         End Function
 
+        ' Suppliers are the hospital's, not a store's: stCode and suCode (the page passes it empty) narrow nothing.
         Public Function GetSupplier(ByVal stCode As String, ByVal filter As String, ByVal suCode As String) As DataTable
             Return GetTable("SELECT suc_name, su_code FROM ps_supplier WHERE suc_name ILIKE '%' || @p0 || '%' ORDER BY suc_name", filter)
         End Function
@@ -82,7 +83,7 @@ Namespace Cylaza.Mediware.CAS.Core
             Return GetTable("SELECT mfc_desc, mf_code FROM ps_manufacturer WHERE mfc_desc ILIKE '%' || @p0 || '%' ORDER BY mfc_desc", filter)
         End Function
 
-        ' drugFilter is a condition on the item table (alias MEDDESC) built by the page.
+        ' drugFilter is a condition on the item table (alias MEDDESC) built by the page; a, b and c come empty and are not used.
         Public Function GetMedicine(ByVal stCode As String, ByVal drugFilter As String, ByVal suCode As String, ByVal a As String, ByVal b As String, ByVal c As String) As DataTable
             Return GetTable("SELECT MEDDESC.itc_desc, MEDDESC.it_code, MEDDESC.itc_alias, mc.mcc_alias, mc.mc_code, COALESCE(st.itn_qoh, 0) AS itn_qoh," &
                 " MEDDESC.itc_purtype, COALESCE(st.itn_lprate, 0) AS itn_lprate, COALESCE(st.itn_originalmrp, 0) AS itn_originalmrp, un.unc_alias, un.un_code," &
