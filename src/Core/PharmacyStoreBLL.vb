@@ -157,14 +157,8 @@ Namespace Cylaza.Mediware.CAS.Core
         End Function
 
         Public Function UpdateCancelQuotation(ByVal quSlNo As String, ByVal reason As String, ByVal userCode As String, ByVal hoCode As String) As Boolean
-            Using con As New NpgsqlConnection(ConnectionString)
-                Using cmd As New NpgsqlCommand("UPDATE ps_quotation SET quc_cancel = 'Y', quc_cancelreason = @p1, quc_canceluser = @p2, qud_cancelled = now()" &
-                        " WHERE qu_slno = @p0 AND ho_code = @p3 AND quc_cancel = 'N'", con)
-                    AddParams(cmd, New Object() {quSlNo, reason, userCode, hoCode})
-                    con.Open()
-                    Return cmd.ExecuteNonQuery() > 0
-                End Using
-            End Using
+            Return GetTable("UPDATE ps_quotation SET quc_cancel = 'Y', quc_cancelreason = @p1, quc_canceluser = @p2, qud_cancelled = now()" &
+                " WHERE qu_slno = @p0 AND ho_code = @p3 AND quc_cancel = 'N' RETURNING qu_slno", quSlNo, reason, userCode, hoCode).Rows.Count > 0
         End Function
     End Class
 End Namespace
