@@ -22,8 +22,8 @@
     <script src="../PharmacyStore/Script/QuotationSupplierWise.js?x=1234" type="text/javascript"></script>
     <script type="text/javascript">
         function Close() {
-            if ('<%= Request("Pagefrom") %>' != '') {
-                window.location.href = '<%= Request("Pagefrom") %>';
+            if ('<%= HttpUtility.JavaScriptStringEncode(Request("Pagefrom")) %>' != '') {
+                window.location.href = '<%= HttpUtility.JavaScriptStringEncode(Request("Pagefrom")) %>';
             } else {
                 window.close();
             }

@@ -50,6 +50,9 @@ Public Class QuotationPageTests
         Assert.Equal("Y", c.Value("HidSupplierBasedItem"))
         Assert.Contains("id=""BtnDeleteQuo""", c.Html)
         Assert.DoesNotContain("id=""BtnDeleteQuo""", PageClient.SignedIn("U2").Html)
+        ' Close goes back to Pagefrom as given, a quote in it included
+        Dim fromMenu = PageClient.SignedIn("U1", "?Pagefrom=" & Uri.EscapeDataString("Menu.aspx?Room=St John's"))
+        Assert.Contains("window.location.href = 'Menu.aspx?Room=St John\u0027s';", fromMenu.Html)
     End Sub
 
     <Fact>
@@ -237,6 +240,7 @@ Public Class QuotationPageTests
         Assert.Equal("", c.Value("hidQuotationSlno"))
         Assert.Equal("", c.Value("txtSupplier"))
         Assert.Empty(c.Rows("hdnslno"))
+        Assert.Equal("P", c.Value("hidTaxBasedOn"))
         Assert.Equal(PageClient.SignedIn().Value("txtQuotationNo"), c.Value("txtQuotationNo"))
     End Sub
 End Class
