@@ -22,8 +22,6 @@ Partial Class PharmacyStore_QuotationSupplierWise
             If IsNothing(dtStoreParams) = False And dtStoreParams.Rows.Count > 0 Then
                 hdnQtyDecimal.Value = dtStoreParams.Rows(0)("PSN_GRNQTYDECIMAL")
             End If
-            Dim dtHoParams As Data.DataTable
-            dtHoParams = New PharmacyStoreBLL().GetInventorySettingsForHospital
             Dim dtStrParms As Data.DataTable
             dtStrParms = New PharmacyStoreBLL().GetStoreParams(Session("StoreCounter"))
             ViewState("params") = dtStrParms
@@ -44,7 +42,6 @@ Partial Class PharmacyStore_QuotationSupplierWise
                 LoadnewQutation()
             End If
             Dim dtSup As Data.DataTable
-            dtSup = New Data.DataTable
             dtSup = New PharmacyStoreBLL().GetPurchaseOrderParameters(Session("StoreCounter"), Session("HoCode"))
             If dtSup.Rows.Count > 0 Then
                 If dtSup.Rows(0)("PSC_SUPP_ITEM") = "Y" Or dtSup.Rows(0)("PSC_SUPP_ITEM") = "S" Then
@@ -59,7 +56,6 @@ Partial Class PharmacyStore_QuotationSupplierWise
     Private Sub LoadRights()
         Dim menuDtl As Data.DataTable
         Dim menuLogic As New MenuBLL()
-        menuDtl = New Data.DataTable
         menuDtl = menuLogic.GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), "PS", "S", "")
         ViewState("Rights") = menuDtl
         If CType(ViewState("Rights"), Data.DataTable).Select("CMENU_UNIQUEID='ALLOW_DELETE_QUOTATION'").Count > 0 Then
@@ -71,10 +67,7 @@ Partial Class PharmacyStore_QuotationSupplierWise
     <WebMethod> _
     Public Shared Function LoadAjax(ByVal paramData As Dictionary(Of String, String)) As String
         Dim labDetl As Data.DataTable
-        Dim _labResultBLL As New LabResultBLL()
-        labDetl = New Data.DataTable
         Dim sb As New StringBuilder
-        sb.Append("")
         Dim retVal = ""
         Try
             If Len(HttpContext.Current.Session("UserCode")) <= 0 Then
@@ -203,8 +196,6 @@ Partial Class PharmacyStore_QuotationSupplierWise
             Dim _PharmacyStoreBLL As New PharmacyStoreBLL()
             Dim _QutMaster As Data.DataTable
             Dim _QutDetl As Data.DataTable
-            _QutMaster = New Data.DataTable
-            _QutDetl = New Data.DataTable
             hidQuotationSlno.Value = QtNo.Trim
             _QutMaster = _PharmacyStoreBLL.GetQutationMaster(QtNo)
             If _QutMaster.Rows.Count > 0 Then
@@ -244,7 +235,6 @@ Partial Class PharmacyStore_QuotationSupplierWise
                 RptQuotationItems.DataBind()
             End If
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             _genFun.RunScript(Me, "ShowError('Error','Error on loading');", True)
         End Try
@@ -302,10 +292,7 @@ Partial Class PharmacyStore_QuotationSupplierWise
     Protected Sub RptQuotationItems_ItemCommand(source As Object, e As System.Web.UI.WebControls.RepeaterCommandEventArgs) Handles RptQuotationItems.ItemCommand
         Try
             Dim PharmacyStoreBLL As New PharmacyStoreBLL()
-            Dim slno As Integer = 0
             Dim LineCount As Integer = 0
-            Dim count As Integer = 0
-            Dim StAlloted As Boolean = False
             Dim _StoreParameterDto As StoreParameterDto
             _StoreParameterDto = PharmacyStoreBLL.LoadCommonParameters(Session("StoreCounter"), Session("HoCode"))
             Dim dtQutDetl As Data.DataTable
@@ -363,7 +350,6 @@ Partial Class PharmacyStore_QuotationSupplierWise
                         dtQutDetl.Clear()
                         For i As Integer = 0 To .Items.Count - 1
                             dr = dtQutDetl.NewRow()
-                            slno = slno + 1
                             dr("Slno") = CType(.Items(i).FindControl("hdnslno"), HtmlControls.HtmlInputHidden).Value.Trim
                             dr("ITC_DESC") = CType(.Items(i).FindControl("txtItemName"), HtmlControls.HtmlInputText).Value.Trim
                             dr("IT_CODE") = CType(.Items(i).FindControl("hidItemCode"), HtmlControls.HtmlInputHidden).Value.Trim
@@ -752,9 +738,6 @@ Partial Class PharmacyStore_QuotationSupplierWise
         End If
     End Function
     Protected Function FormatDiscountRate(ByVal Val As Object) As String
-        Dim _PharmacyStoreBLL = New PharmacyStoreBLL()
-        Dim _StoreParameterDto As StoreParameterDto
-        _StoreParameterDto = _PharmacyStoreBLL.LoadCommonParameters(Session("StoreCounter"), Session("HoCode"))
         If IsDBNull(Val) Then
             FormatDiscountRate = FormatNumber(0, 2, , , TriState.False)
         Else
