@@ -120,11 +120,10 @@ Partial Class PharmacyStore_QuotationSupplierWise
                     suCode = paramData.Item("SupCode").ToString
                 End If
 
-                Dim inPrepBLL = New IndentPreparationBLL()
-                Dim inPrepBLL1 = New PharmacyStoreBLL()
+                Dim _PharmacyStoreBLL = New PharmacyStoreBLL()
                 Dim drugFilter As String = ""
                 drugFilter = " MEDDESC.ITC_DESC like '%" & paramData.Item("sFilter").ToUpper().Replace("'", "''") & "%'"
-                labDetl = inPrepBLL1.GetMedicine(HttpContext.Current.Session("StoreCounter"), drugFilter, suCode, "", "", "")
+                labDetl = _PharmacyStoreBLL.GetMedicine(HttpContext.Current.Session("StoreCounter"), drugFilter, suCode, "", "", "")
                 If labDetl.Rows.Count > 0 And IsNothing(labDetl) = False Then
                     sb.AppendLine("<Ul>")
                 End If
@@ -136,12 +135,12 @@ Partial Class PharmacyStore_QuotationSupplierWise
                     sb.AppendLine("</Ul>")
                 End If
             ElseIf paramData.Item("Type") = "ItemCode" Then
-                Dim inPrepBLL1 = New IndentPreparationBLL()
-                Dim drugFilter1 As String = ""
-                drugFilter1 = " MEDDESC.ITC_ALIAS like '%" & paramData.Item("sFilter").ToUpper().Replace("'", "''") & "%'"
+                Dim inPrepBLL = New IndentPreparationBLL()
+                Dim drugFilter As String = ""
+                drugFilter = " MEDDESC.ITC_ALIAS like '%" & paramData.Item("sFilter").ToUpper().Replace("'", "''") & "%'"
                 Dim supCode As String = ""
                 supCode = paramData.Item("SupCode").ToString
-                labDetl = inPrepBLL1.GetMedicine(HttpContext.Current.Session("StoreCounter"), drugFilter1, supCode, "", "", "")
+                labDetl = inPrepBLL.GetMedicine(HttpContext.Current.Session("StoreCounter"), drugFilter, supCode, "", "", "")
 
                 If labDetl.Rows.Count > 0 And IsNothing(labDetl) = False Then
                     sb.AppendLine("<Ul>")
