@@ -9,7 +9,6 @@ Namespace ASP
         Inherits Global.PharmacyStore_QuotationSupplierWise
 
         Private Shared __initialized As Boolean
-        Private Shared __stringResource As Object
         Private Shared __fileDependencies As Object
 
         <DebuggerNonUserCode()>
@@ -2207,7 +2206,6 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Protected Overrides Sub FrameworkInitialize()
             MyBase.FrameworkInitialize()
-            Me.SetStringResourcePointer(__stringResource, 0)
             __BuildControlTree(Me)
             AddWrappedFileDependencies(__fileDependencies)
             Request.ValidateInput()
