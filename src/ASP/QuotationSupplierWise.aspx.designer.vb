@@ -454,7 +454,6 @@ Namespace ASP
 
         Public Sub __DataBind__control17(sender As Object, e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("ITC_DESC"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -472,7 +471,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control18(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("ITC_DESC"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -488,7 +486,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control19(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("ITC_DESC"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -504,7 +501,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control20(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("IT_CODE"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -520,7 +516,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control21(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("PreItCode"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -536,7 +531,6 @@ Namespace ASP
 
         Public Sub __DataBind__control22(sender As Object, e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("MFC_DESC"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -554,7 +548,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control23(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("MFC_DESC"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -570,7 +563,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control24(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("MFC_DESC"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -586,7 +578,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control25(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("MF_CODE"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -602,7 +593,6 @@ Namespace ASP
 
         Public Sub __DataBind__control26(sender As Object, e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("MCC_ALIAS"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -620,7 +610,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control27(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("MCC_ALIAS"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -636,7 +625,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control28(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("MCC_ALIAS"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -652,7 +640,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control29(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("MC_CODE"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -710,7 +697,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control34(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("QtyType"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -726,7 +712,6 @@ Namespace ASP
 
         Public Sub __DataBind__control35(sender As Object, e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("QUN_QTY"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -744,7 +729,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control36(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(Me.Eval("QUN_QTY")), CultureInfo.CurrentCulture)
         End Sub
 
@@ -760,7 +744,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control37(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(Me.Eval("QUN_QTY")), CultureInfo.CurrentCulture)
         End Sub
 
@@ -818,7 +801,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control42(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("FreeType"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -834,7 +816,6 @@ Namespace ASP
 
         Public Sub __DataBind__control43(sender As Object, e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("QUN_FREEQTY"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -852,7 +833,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control44(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(Me.Eval("QUN_FREEQTY")), CultureInfo.CurrentCulture)
         End Sub
 
@@ -868,7 +848,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control45(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(Me.Eval("QUN_FREEQTY")), CultureInfo.CurrentCulture)
         End Sub
 
@@ -884,7 +863,6 @@ Namespace ASP
 
         Public Sub __DataBind__control46(sender As Object, e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("QUN_RATE"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -902,7 +880,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control47(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(formatRate(Me.Eval("QUN_RATE")), CultureInfo.CurrentCulture)
         End Sub
 
@@ -918,7 +895,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control48(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(formatRate(Me.Eval("QUN_RATE")), CultureInfo.CurrentCulture)
         End Sub
 
@@ -934,7 +910,6 @@ Namespace ASP
 
         Public Sub __DataBind__control49(sender As Object, e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("QUN_MRP"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -952,7 +927,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control50(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(formatRate(Me.Eval("QUN_MRP")), CultureInfo.CurrentCulture)
         End Sub
 
@@ -968,7 +942,6 @@ Namespace ASP
 
         Public Sub __DataBind__control51(sender As Object, e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("TXC_DESC"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -986,7 +959,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control52(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("TXC_DESC"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1002,7 +974,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control53(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("TXC_DESC"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1018,7 +989,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control54(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("TX_CODE"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1034,7 +1004,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control55(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("TXN_PURPER"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1050,7 +1019,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control56(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("TXN_MRPPER"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1066,7 +1034,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control57(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("QUC_TAXONMRP"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1082,7 +1049,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control58(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("TXC_FREEQTYTAX"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1098,7 +1064,6 @@ Namespace ASP
 
         Public Sub __DataBind__control59(sender As Object, e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("QUN_TAXAMT"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -1116,7 +1081,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control60(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(Me.Eval("QUN_TAXAMT")), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1132,7 +1096,6 @@ Namespace ASP
 
         Public Sub __DataBind__control61(sender As Object, e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("QUN_DISPER"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -1150,7 +1113,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control62(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(Me.Eval("QUN_DISPER")), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1166,7 +1128,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control63(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(Me.Eval("QUN_DISPER")), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1182,7 +1143,6 @@ Namespace ASP
 
         Public Sub __DataBind__control64(sender As Object, e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("DiscAmount"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -1200,7 +1160,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control65(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(Me.Eval("DiscAmount")), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1216,7 +1175,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control66(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(Me.Eval("DiscAmount")), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1253,7 +1211,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control68(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("SAVED"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1269,7 +1226,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control69(sender As Object, e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(Me.Eval("REMOVED"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1585,7 +1541,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control86(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(0), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1645,7 +1600,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control91(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(0), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1665,7 +1619,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control92(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(formatRate(0), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1685,7 +1638,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control93(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(formatRate(0), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1770,7 +1722,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control101(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(0), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1789,7 +1740,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control102(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(0), CultureInfo.CurrentCulture)
         End Sub
 
@@ -1809,7 +1759,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control103(sender As Object, e As EventArgs)
             Dim target As HtmlInputText = CType(sender, HtmlInputText)
-            Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.Value = Convert.ToString(FormatQty(0), CultureInfo.CurrentCulture)
         End Sub
 
