@@ -24,7 +24,7 @@ pkill -f "fastcgi-mono-server4.*$ROOT/src" || true
 [ -f "$RUN/nginx.pid" ] && kill "$(cat "$RUN/nginx.pid")" 2>/dev/null || true
 sleep 1
 MONO_IOMAP=all nohup fastcgi-mono-server4 /applications=/:"$ROOT/src" /socket=tcp:127.0.0.1:$FCGI_PORT > "$RUN/fastcgi.log" 2>&1 &
-sed -e "s|@ROOT@|$ROOT|g" -e "s|@RUN@|$RUN|g" -e "s|@PORT@|$PORT|g" -e "s|@FCGI@|$FCGI_PORT|g" scripts/nginx.conf > "$RUN/nginx.conf"
+sed -e "s|@ROOT@|$ROOT|g" -e "s|@RUN@|$RUN|g" -e "s|@PORT@|$PORT|g" -e "s|@FCGI@|$FCGI_PORT|g" -e "s|@USER@|$(id -un) $(id -gn)|g" scripts/nginx.conf > "$RUN/nginx.conf"
 nginx -c "$RUN/nginx.conf"
 for i in $(seq 60); do
     curl -sf -o /dev/null "http://127.0.0.1:$PORT/Login.aspx" && break

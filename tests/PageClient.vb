@@ -12,6 +12,7 @@ Public Class PageClient
     Private ReadOnly http As HttpClient
     Public Property Html As String
     Public Property Url As String
+    Public Property Status As HttpStatusCode
 
     Public Sub New()
         http = New HttpClient(New HttpClientHandler With {.CookieContainer = New CookieContainer()}) With {
@@ -31,6 +32,7 @@ Public Class PageClient
 
     Private Function Read(response As HttpResponseMessage) As String
         Url = response.RequestMessage.RequestUri.PathAndQuery
+        Status = response.StatusCode
         Html = response.Content.ReadAsStringAsync().Result
         Return Html
     End Function

@@ -37,6 +37,9 @@ Public Class QuotationPageTests
         c.Open("/Login.aspx?UserCode=U1&UserName=Tester&HoCode=H1&StoreCounter=ST1&ReturnUrl=" & Uri.EscapeDataString(PageClient.PagePath))
         Assert.Equal(PageClient.PagePath, c.Url)
         Assert.NotEmpty(c.Value("txtQuotationNo"))
+        ' the page's own script is served beside it
+        c.Open("/PharmacyStore/Script/QuotationSupplierWise.js")
+        Assert.Equal(Net.HttpStatusCode.OK, c.Status)
     End Sub
 
     <Fact>
